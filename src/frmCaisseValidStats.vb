@@ -147,7 +147,7 @@ Public Class frmCaisseValidStats
     End Function
 
     Private Function HasCaisseWithClotureAveugle() As Boolean
-        Using cx As New dcCaisseDataContext(defs.gDBConfigMgr.cxString)
+        Using cx As New dcCaisseDataContext(slConnect.defs.gDBConfigMgr.cxString)
             Dim r As Boolean = _
                 (From p As ECaisse.Poste In cx.Postes _
                         Where p.idMag <> 0 And CBool(p.assigned) = False _

@@ -34,27 +34,27 @@ Namespace My
             If pLng <> "" Then
                 Select Case pLng
                     Case "fr"
-                        defs.gInterfaceLanguage = InterfaceLanguage.fr
+                        slBase.defs.gInterfaceLanguage = InterfaceLanguage.fr
                         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("fr-FR")
                     Case "en"
-                        defs.gInterfaceLanguage = InterfaceLanguage.en
+                        slBase.defs.gInterfaceLanguage = InterfaceLanguage.en
                         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en")
                     Case "ru"
-                        defs.gInterfaceLanguage = InterfaceLanguage.ru
+                        slBase.defs.gInterfaceLanguage = InterfaceLanguage.ru
                         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("ru")
                     Case "it"
-                        defs.gInterfaceLanguage = InterfaceLanguage.it
+                        slBase.defs.gInterfaceLanguage = InterfaceLanguage.it
                         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("it")
                     Case "sp"
-                        defs.gInterfaceLanguage = InterfaceLanguage.sp
-                        System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("sp")
+                        slBase.defs.gInterfaceLanguage = InterfaceLanguage.sp
+                        System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("es")
                     ' An unknown code only shows a message: startup goes on without setting
                     ' gInterfaceLanguage or the UI culture.
                     Case Else
                         Syvoza.slTools.SyvozaMessage.Show("Ligne de commande incorrecte:", "Langage " & pLng & " non supporté", "Erreur de lancement")
                 End Select
             Else
-                defs.gInterfaceLanguage = InterfaceLanguage.Internal
+                slBase.defs.gInterfaceLanguage = InterfaceLanguage.Internal
             End If
             ' Rebuilding the culture from its name gives a writable instance, so its
             ' DateTimeFormat can be replaced below; a read-only culture would throw.

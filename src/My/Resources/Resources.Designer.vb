@@ -3237,8 +3237,9 @@ Namespace My.Resources
         End Property
         
         '''<summary>
-        '''  Recherche une chaîne localisée semblable à {0} caisses ont été validées
-        '''{1} caisses n&apos;ont pas été validées..
+        '''  Recherche une chaîne localisée semblable à {1} caisses ont été validées
+        '''{2} caisses n&apos;ont pas été validées
+        '''{3}.
         '''</summary>
         Friend ReadOnly Property TxtFormatCaissesOntEteValidees02CaissesNOntPasEteValidees03() As String
             Get
