@@ -48,6 +48,25 @@ Public Class frmVentesAnnulees
         lastCol
     End Enum
 
+    ''' <summary>
+    ''' One row a cancelled sale of the selected stores over the period, its columns in colDef order.
+    ''' </summary>
+    Protected Overrides Function FillGrid() As Integer
+        ucDateSel.Store()
+        Using Cmd As New slConnect.cProcExec("GetVentesAnnulees")
+            Using rd As SqlClient.SqlDataReader = Cmd.ExecReader()
+                While rd.Read
+                    With fgResult.Rows.Add
+                        For col As Integer = 0 To colDef.lastCol - 1
+                            .Item(col) = rd(col)
+                        Next
+                    End With
+                    FillGrid += 1
+                End While
+            End Using
+        End Using
+    End Function
+
     Protected Overrides Sub ZoomGrid(gridRow As Row)
         ' The store selection in place before the zoom is saved here and put back once the
         ' register session dialog closes.
