@@ -8,6 +8,7 @@ Public Module Gui
     Private ReadOnly conditions As New List(Of Func(Of Boolean))
     Private ReadOnly actions As New List(Of Action)
     Private timer As Timer
+    Private failure As Exception
     ''' <summary>Caption and text of each message box seen, "caption|text".</summary>
     Public ReadOnly Messages As New List(Of String)
 
@@ -35,7 +36,17 @@ Public Module Gui
         timer.Dispose()
         timer = Nothing
         If conditions.Count > 0 Then NewTimer()
-        act()
+        Try
+            act()
+        Catch ex As Exception
+            ' A failed step closes the windows, so the test returns and reports it.
+            failure = ex
+            conditions.Clear()
+            actions.Clear()
+            For Each f As Form In Application.OpenForms.OfType(Of Form)().ToList()
+                f.Close()
+            Next
+        End Try
     End Sub
 
     ''' <summary>The first open, visible form of that type, or Nothing.</summary>
@@ -58,6 +69,23 @@ Public Module Gui
                End Sub)
     End Sub
 
+    ''' <summary>The first control of that type under parent.</summary>
+    Public Function FindControl(Of T As Control)(ByVal parent As Control) As T
+        For Each c As Control In parent.Controls
+            Dim found As T = If(TypeOf c Is T, CType(c, T), FindControl(Of T)(c))
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>What the main window sets up at the login: the database, the user's access, the stores.</summary>
+    Public Sub Login(ByVal access As Syvoza.slBase.UserAccess)
+        Syvoza.slConnect.defs.gDBConfigMgr.cxString = Global.Syvoza.Detail.My.MySettings.Default.DetailConnectionString
+        Syvoza.slConnect.defs.gTxMgr.Connect()
+        Syvoza.slBase.defs.gUserAccess = access
+        Syvoza.slCommun.defs.gMagSelector = New Syvoza.slCommun.cMagSelector()
+    End Sub
+
     ''' <summary>Pumps messages until the steps are done or the time is out.</summary>
     Public Sub WaitSteps(Optional ByVal seconds As Integer = 30)
         Dim limit As Date = Now.AddSeconds(seconds)
@@ -70,6 +98,9 @@ Public Module Gui
         actions.Clear()
         If timer IsNot Nothing Then timer.Dispose()
         timer = Nothing
+        Dim stepFailure As Exception = failure
+        failure = Nothing
+        If stepFailure IsNot Nothing Then Throw New Exception("step failed", stepFailure)
         If left > 0 Then Throw New TimeoutException(left & " step(s) not reached")
     End Sub
 End Module

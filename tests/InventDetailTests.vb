@@ -1,0 +1,56 @@
+Imports Syvoza.Detail
+
+''' <summary>
+''' frmInventDetail on the demo inventory log 1 (Magasin Centre, 4 rows, gaps -2, +1, -1, +3).
+''' </summary>
+Public Class InventDetailTests
+    <Fact>
+    Public Sub ShowsTheLogWithItsTotalAndExportsItToPHL()
+        Login(Syvoza.slBase.UserAccess.wr)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "invent1.phl")
+        IO.File.Delete(file)
+        Dim shown As String = Nothing, total As Object = Nothing
+        [Step](Function() Find(Of frmInventDetail)() IsNot Nothing,
+               Sub()
+                   Dim f As frmInventDetail = Find(Of frmInventDetail)()
+                   shown = String.Join("|", f.lblMag.Text, f.lblDesc.Text, f.fgResult.Rows.Count, f.fgResult(1, 0), f.fgResult(1, 1))
+                   total = f.fgResult(5, 2)
+                   f.btPrint.Parent.Controls.OfType(Of Button)().First(Function(b) b.Text = "Exporter en PHL").PerformClick()
+               End Sub)
+        [Step](Function() SaveDialog() IsNot Nothing,
+               Sub()
+                   Dim d As Form = SaveDialog()
+                   d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                   d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+               End Sub)
+        [Step](Function() IO.File.Exists(file), Sub() Find(Of frmInventDetail)().Close())
+        Using f As New frmInventDetail
+            f.ShowDialog(1)
+        End Using
+        WaitSteps()
+        Check.AreEqual("Magasin Centre|Inventaire tournant pulls et jeans|6|100001|Pull col V", shown, "labels and rows")
+        Check.AreEqual(1D, total, "total of the gaps")
+        Check.AreEqual("100001;-2|100002;1|100003;-1|100005;3", String.Join("|", IO.File.ReadAllLines(file)), "PHL file")
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownLogShowsNothing()
+        Login(Syvoza.slBase.UserAccess.wr)
+        Dim shown As String = Nothing
+        [Step](Function() Find(Of frmInventDetail)() IsNot Nothing,
+               Sub()
+                   Dim f As frmInventDetail = Find(Of frmInventDetail)()
+                   shown = f.lblMag.Text & "|" & f.lblDate.Text & "|" & f.fgResult.Rows.Count
+                   f.Close()
+               End Sub)
+        Using f As New frmInventDetail
+            f.ShowDialog(99)
+        End Using
+        WaitSteps()
+        Check.AreEqual("||1", shown, "empty labels, no rows")
+    End Sub
+
+    Private Shared Function SaveDialog() As Form
+        Return Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
+    End Function
+End Class
