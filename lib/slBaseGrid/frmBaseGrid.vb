@@ -46,7 +46,7 @@ Public Class frmBaseGrid
         fgResult = New C1FlexGrid With {.Dock = DockStyle.Fill}
         btPrint = New Button With {.Text = "&Imprimer", .Bounds = New Rectangle(464, 384, 80, 26), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right}
         btClose = New Button With {.Text = "&Fermer", .Bounds = New Rectangle(552, 384, 80, 26), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right}
-        C1StatusBar1 = New C1.Win.C1Ribbon.C1StatusBar
+        C1StatusBar1 = New C1.Win.C1Ribbon.C1StatusBar With {.AutoSize = False, .Height = 22}
         tTip = New ToolTip(components) With {.ShowAlways = True} ' cell tips show in an inactive window too
         C1StatusBar1.Items.AddRange({lblStatus, pbStatus})
         gbResult.Controls.Add(fgResult)
