@@ -24,6 +24,9 @@ Public Class VentesAnnuleesTests
                            String.Format(Globalization.CultureInfo.InvariantCulture, "{0}|{1:dd/MM/yyyy HH:mm}|{2}|{3}|{4}|{5}|{6}|{7}", values), "first sale")
             Check.AreEqual(False, f.fgResult(3, 5), "the sale of an open till")
             Check.IsTrue(Not f.lblNoResult.Visible, "results")
+            f.elemSel.SetItemChecked(1, False)
+            f.btSearch.PerformClick()
+            Check.AreEqual(3, f.fgResult.Rows.Count, "Magasin Gare left out")
             f.ucDateSel.StartDate = #10/1/2026#
             f.ucDateSel.EndDate = #10/31/2026#
             f.btSearch.PerformClick()
