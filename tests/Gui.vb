@@ -54,16 +54,16 @@ Public Module Gui
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
     End Function
 
-    ''' <summary>The message box on screen, or Nothing.</summary>
-    Public Function MessageBox() As Form
-        Return Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+    ''' <summary>The visible form whose class has that name (MessageBoxForm for a message box), or Nothing.</summary>
+    Public Function OpenForm(ByVal className As String) As Form
+        Return Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = className)
     End Function
 
     ''' <summary>Waits for the next message box, records it and closes it.</summary>
     Public Sub CloseMessageBox()
-        [Step](Function() MessageBox() IsNot Nothing,
+        [Step](Function() OpenForm("MessageBoxForm") IsNot Nothing,
                Sub()
-                   Dim box As Form = MessageBox()
+                   Dim box As Form = OpenForm("MessageBoxForm")
                    Messages.Add(box.Text & "|" & CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                    box.Close()
                End Sub)

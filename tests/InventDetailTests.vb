@@ -22,9 +22,9 @@ Public Class InventDetailTests
                    f.btPrint.Parent.Controls.OfType(Of Button)().First(Function(b) b.Text = "Exporter en PHL").PerformClick()
                End Sub)
         CloseMessageBox()
-        [Step](Function() SaveDialog() IsNot Nothing,
+        [Step](Function() OpenForm("DialogForm") IsNot Nothing,
                Sub()
-                   Dim d As Form = SaveDialog()
+                   Dim d As Form = OpenForm("DialogForm")
                    d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                    d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                End Sub)
@@ -55,8 +55,4 @@ Public Class InventDetailTests
         WaitSteps()
         Check.AreEqual("||1", shown, "empty labels, no rows")
     End Sub
-
-    Private Shared Function SaveDialog() As Form
-        Return Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
-    End Function
 End Class
