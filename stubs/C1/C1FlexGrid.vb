@@ -144,13 +144,12 @@ Namespace C1.Win.C1FlexGrid
         End Function
     End Class
 
-    Public Class RowCollection
+    ''' <summary>The rows or the columns of a grid: Count adds or removes items at the end.</summary>
+    Public MustInherit Class GridItemCollection(Of T)
         Friend grid As C1FlexGrid
-        Friend ReadOnly list As New List(Of Row)
-        ''' <summary>Row height in pixels.</summary>
-        Public Property DefaultSize As Integer = 17
-        ''' <summary>Number of header rows at the top; row 0 shows the column captions.</summary>
-        Public Property Fixed As Integer = 1
+        Friend ReadOnly list As New List(Of T)
+
+        Protected MustOverride Function NewItem() As T
 
         Public Property Count As Integer
             Get
@@ -159,17 +158,29 @@ Namespace C1.Win.C1FlexGrid
             Set(ByVal value As Integer)
                 If value < list.Count Then list.RemoveRange(value, list.Count - value)
                 While list.Count < value
-                    list.Add(New Row With {.grid = grid})
+                    list.Add(NewItem())
                 End While
                 grid.Invalidate()
             End Set
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Row
+        Default Public ReadOnly Property Item(ByVal index As Integer) As T
             Get
                 Return list(index)
             End Get
         End Property
+    End Class
+
+    Public Class RowCollection
+        Inherits GridItemCollection(Of Row)
+        ''' <summary>Row height in pixels.</summary>
+        Public Property DefaultSize As Integer = 17
+        ''' <summary>Number of header rows at the top; row 0 shows the column captions.</summary>
+        Public Property Fixed As Integer = 1
+
+        Protected Overrides Function NewItem() As Row
+            Return New Row With {.grid = grid}
+        End Function
 
         Public Function Add() As Row
             Count += 1
@@ -185,27 +196,11 @@ Namespace C1.Win.C1FlexGrid
     End Class
 
     Public Class ColumnCollection
-        Friend grid As C1FlexGrid
-        Friend ReadOnly list As New List(Of Column)
+        Inherits GridItemCollection(Of Column)
 
-        Public Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-            Set(ByVal value As Integer)
-                If value < list.Count Then list.RemoveRange(value, list.Count - value)
-                While list.Count < value
-                    list.Add(New Column With {.grid = grid})
-                End While
-                grid.Invalidate()
-            End Set
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Column
-            Get
-                Return list(index)
-            End Get
-        End Property
+        Protected Overrides Function NewItem() As Column
+            Return New Column With {.grid = grid}
+        End Function
     End Class
 
     Public Class GridTree
