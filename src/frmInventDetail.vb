@@ -69,6 +69,7 @@ Public Class frmInventDetail
             lblDate.Text = ""
             lblDesc.Text = ""
             lblMag.Text = ""
+            MyBase.EndDatabaseSearch()
             Return 0
         End If
 
