@@ -25,9 +25,9 @@ Public Class frmCaisseValidStats
         New slCommun.cGridColDesc(My.Resources.ButtonNonCloturee, slCommun.cGridColDesc.gridColType.checkbox), _
         New slCommun.cGridColDesc(My.Resources.ButtonDejaValidee, slCommun.cGridColDesc.gridColType.checkbox), _
         New slCommun.cGridColDesc(My.Resources.ButtonContientDivers, slCommun.cGridColDesc.gridColType.checkbox), _
-        New slCommun.cGridColDesc("Anomalie clôture", slCommun.cGridColDesc.gridColType.checkboxNull, 1), _
-        New slCommun.cGridColDesc("idCaisse", slCommun.cGridColDesc.gridColType.cHidden, 1), _
-        New slCommun.cGridColDesc("idMag", slCommun.cGridColDesc.gridColType.cHidden, 1) _
+        New slCommun.cGridColDesc("Anomalie clôture", slCommun.cGridColDesc.gridColType.checkboxNull, slCommun.cGridColDesc.flagHidden), _
+        New slCommun.cGridColDesc("idCaisse", slCommun.cGridColDesc.gridColType.cHidden, slCommun.cGridColDesc.flagHidden), _
+        New slCommun.cGridColDesc("idMag", slCommun.cGridColDesc.gridColType.cHidden, slCommun.cGridColDesc.flagHidden) _
         }
     Dim styleJour As CellStyle
 
@@ -91,7 +91,7 @@ Public Class frmCaisseValidStats
                 ' rows follow at level 1.
                 If key <> rd.GetDateTime(3).ToShortDateString Then
                     If key.Length <> 0 Then
-                        fgResult(RowJour, 0) = key
+                        fgResult(RowJour, coldef.dateCaisse) = key
                         ' Day row: pasCloture is set if any till is open, while dejaValide and
                         ' contientDivers are set only if every till has them. For example, one
                         ' closed till and one open till give a day with pasCloture set.
@@ -127,7 +127,7 @@ Public Class frmCaisseValidStats
             End While
             ' The last day has no following date to trigger its write, so it is written here.
             If key.Length <> 0 Then
-                fgResult(RowJour, 0) = key
+                fgResult(RowJour, coldef.dateCaisse) = key
                 fgResult(RowJour, coldef.pasCloture) = Not cpJour
                 fgResult(RowJour, coldef.contientDivers) = cpDivers
                 fgResult(RowJour, coldef.dejaValide) = cpStats

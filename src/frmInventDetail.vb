@@ -17,7 +17,7 @@ Public Class frmInventDetail
 
     Private myColList As New List(Of cGridColDesc) From {New cGridColDesc(My.Resources.ButtonArticle, cGridColDesc.gridColType.article), _
                                                          New cGridColDesc(My.Resources.ButtonDescription, cGridColDesc.gridColType.description), _
-                                                         New cGridColDesc(My.Resources.ButtonEcart, cGridColDesc.gridColType.nbDecimal, 2)}
+                                                         New cGridColDesc(My.Resources.ButtonEcart, cGridColDesc.gridColType.nbDecimal, cGridColDesc.flagTotal)}
 
     Private idLog As Integer
 
@@ -53,7 +53,7 @@ Public Class frmInventDetail
     Protected Overrides Sub HandleCustomMenu1()
         ' Export runs only when the grid holds data rows.
         If MyBase.dataRows > 0 Then
-            Utils.ExportToPHL(fgResult, firstDataRow, lastDataRow, 0, 2, Nothing, -1, False, False)
+            Utils.ExportToPHL(fgResult, firstDataRow, lastDataRow, colDef.idArt, colDef.ecart, Nothing, -1, False, False)
         End If
     End Sub
 

@@ -14,8 +14,8 @@ Public Class frmVentesAnnulees
              New slCommun.cGridColDesc("Vendeur", slCommun.cGridColDesc.gridColType.String), _
              New slCommun.cGridColDesc("Articles", slCommun.cGridColDesc.gridColType.String), _
              New slCommun.cGridColDesc("Cloturée", slCommun.cGridColDesc.gridColType.Boolean), _
-             New slCommun.cGridColDesc("idMag", slCommun.cGridColDesc.gridColType.Integer, 1), _
-             New slCommun.cGridColDesc("idCaisse", slCommun.cGridColDesc.gridColType.Integer, 1)}
+             New slCommun.cGridColDesc("idMag", slCommun.cGridColDesc.gridColType.Integer, slCommun.cGridColDesc.flagHidden), _
+             New slCommun.cGridColDesc("idCaisse", slCommun.cGridColDesc.gridColType.Integer, slCommun.cGridColDesc.flagHidden)}
 
     Sub New()
         ' Cet appel est requis par le concepteur.
