@@ -286,19 +286,19 @@ Public Class frmCaisseValidStats
             ' maj des infos parents
             Dim parentDay As Node = gridRow.Node.GetNode(NodeTypeEnum.Parent)
             Dim child As Node = parentDay.GetNode(NodeTypeEnum.FirstChild)
-            Dim ok As Boolean = True
-            Dim ok2 As Boolean = True
-            Dim ok3 As Boolean = True
+            Dim cpStats As Boolean = True
+            Dim cpDivers As Boolean = True
+            Dim cpJour As Boolean = True
 
             While child IsNot Nothing
-                ok3 = ok3 And (CBool(child.Row.Item(coldef.pasCloture)) = False)
-                ok = ok And CBool(child.Row.Item(coldef.dejaValide))
-                ok2 = ok2 And CBool(child.Row.Item(coldef.contientDivers))
+                cpJour = cpJour And (CBool(child.Row.Item(coldef.pasCloture)) = False)
+                cpStats = cpStats And CBool(child.Row.Item(coldef.dejaValide))
+                cpDivers = cpDivers And CBool(child.Row.Item(coldef.contientDivers))
                 child = child.GetNode(NodeTypeEnum.NextSibling)
             End While
-            parentDay.Row.Item(coldef.pasCloture) = Not ok3
-            parentDay.Row.Item(coldef.contientDivers) = ok2
-            parentDay.Row.Item(coldef.dejaValide) = ok
+            parentDay.Row.Item(coldef.pasCloture) = Not cpJour
+            parentDay.Row.Item(coldef.contientDivers) = cpDivers
+            parentDay.Row.Item(coldef.dejaValide) = cpStats
             slCommun.defs.gMagSelector.RestoreMagSelection()
         End If
     End Sub
