@@ -20,14 +20,14 @@ Public Class AssemblyInfo
 #Region " Public Properties "
     Public ReadOnly Property AsmName() As String
         Get
-            Return myType.Assembly.GetName().Name.ToString()
+            Return myType.Assembly.GetName().Name
         End Get
     End Property
 
 
     Public ReadOnly Property AsmFQName() As String
         Get
-            Return myType.Assembly.GetName().FullName.ToString()
+            Return myType.Assembly.GetName().FullName
         End Get
     End Property
 
@@ -104,7 +104,7 @@ Public Class AssemblyInfo
     End Property
     Public ReadOnly Property ShortVersion() As String
         Get
-            Return myType.Assembly.GetName().Version.Major & ("." & myType.Assembly.GetName().Version.Minor & ("." & myType.Assembly.GetName().Version.Build))
+            Return myType.Assembly.GetName().Version.Major & "." & myType.Assembly.GetName().Version.Minor & "." & myType.Assembly.GetName().Version.Build
         End Get
     End Property
 #End Region

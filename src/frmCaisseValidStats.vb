@@ -148,11 +148,9 @@ Public Class frmCaisseValidStats
 
     Private Function HasCaisseWithClotureAveugle() As Boolean
         Using cx As New dcCaisseDataContext(slConnect.defs.gDBConfigMgr.cxString)
-            Dim r As Boolean = _
-                (From p As ECaisse.Poste In cx.Postes _
+            Return (From p As ECaisse.Poste In cx.Postes _
                         Where p.idMag <> 0 And CBool(p.assigned) = False _
                             Select p.options).Any(Function(o As Integer) (o And ECaisse.PosteOptions.DeclarationAveugle) <> 0)
-            Return r
         End Using
     End Function
 

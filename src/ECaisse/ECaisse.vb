@@ -1,4 +1,4 @@
-Imports system.Data.Linq
+Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 Imports System.ComponentModel
 
